@@ -22,10 +22,10 @@ Public Class Form1
         ' is switched.
         Application.DoEvents()
         Dim vs As C1.Win.C1Ribbon.VisualStyle = VisualStyle.Custom
-        Dim tt As C1.Win.C1Themes.C1Theme = getApplicationTheme()
+        Dim theme As C1.Win.C1Themes.C1Theme = getApplicationTheme()
         ' Only these six theme names have a matching ribbon style; any other theme leaves the
         ' window on Custom.
-        Select Case tt.Name
+        Select Case theme.Name
             Case "Office2007Black"
                 vs = C1.Win.C1Ribbon.VisualStyle.Office2007Black
             Case "Office2007Blue"
